@@ -116,6 +116,7 @@ Public Class TdsSession
         Dim out As New MemoryStream
         Dim w As New BinaryWriter(out)
         Dim doneToken As Byte = CByte(If(isRpc, &HFE, &HFD))
+        Dim statementDoneToken As Byte = CByte(If(isRpc, &HFF, &HFD))
         Try
             Dim pos As Integer = BitConverter.ToInt32(message, 0)
             Dim sql As String
@@ -143,7 +144,7 @@ Public Class TdsSession
             For i As Integer = 0 To results.Count - 1
                 If results(i).IsResultSet Then WriteResultSet(w, results(i))
                 Dim more As Boolean = isRpc OrElse i < results.Count - 1
-                w.Write(Done(CByte(If(isRpc, &HFF, &HFD)), DoneCount Or If(more, DoneMore, 0S), CShort(If(results(i).IsResultSet, &HC1, 0)), results(i).Count))
+                w.Write(Done(statementDoneToken, DoneCount Or If(more, DoneMore, 0S), CShort(If(results(i).IsResultSet, &HC1, 0)), results(i).Count))
             Next
             If isRpc Then
                 w.Write(CByte(&H79)) : w.Write(0)
