@@ -11,16 +11,16 @@ Public Class JobTests
 
     <Fact>
     Public Sub Start_OpensForm1AsTheMainWindow()
-        Dim shown As Form1 = Nothing
+        Dim shown As Form = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
-                shown = Application.OpenForms.OfType(Of Form1)().FirstOrDefault()
+                shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault()
                 If shown IsNot Nothing Then timer.Stop() : shown.Close()
             End Sub
         timer.Start()
         Call New Global.AppliGARTEFEN.My.MyApplication().Run({})
-        Assert.NotNull(shown)
+        Assert.IsType(Of Form1)(shown)
         Assert.Equal("Connexion GARTEFEN", shown.Text)
     End Sub
 
