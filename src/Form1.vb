@@ -179,6 +179,7 @@ Public Class Form1
             time2 = TimeSpan.Zero
             Timer2.Start()
             valeurinfobox = MsgBox("Toujours connecté ? ", MsgBoxStyle.YesNo, "Vérification connexion")
+            If statutCo = False Then Me.Close()
             If valeurinfobox = 6 Then
                 Timer2.Stop()
                 time2 = TimeSpan.Zero
@@ -306,6 +307,9 @@ Public Class Form1
             Me.UserTableAdapter1.UPDATEStatut(False, Today, collab)
             statutCo = False
             Me.Close()
+            For Each fenetre As Form In Application.OpenForms
+                If fenetre.Modal Then fenetre.DialogResult = DialogResult.Cancel : Exit For
+            Next
         End If
     End Sub
 

@@ -164,11 +164,37 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub NoAnswerWithinFiveMinutes_DisconnectsByForce()
-        Dim form As Form1 = Connected()
-        SetField(form, "timdeco", TimeSpan.FromMinutes(5))
-        Raise(form, "Timer2_Tick")
-        Assert.True(form.IsDisposed)
+    Public Sub NoAnswerWithinFiveMinutes_DisconnectsByForceAndEnds()
+        AddCollaborator(Collab, False)
+        AddLicence(1, False, "Libre")
+        AddLicence(2, False, "Libre")
+        Dim box As Form = Nothing
+        Dim ticks As Integer
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim form As Form1 = Application.OpenForms.OfType(Of Form1)().FirstOrDefault()
+                ticks += 1
+                If ticks = 1 Then
+                    ' An hour has passed: Form1's next tick asks whether he is still there.
+                    SetField(form, "time2", TimeSpan.FromMinutes(60))
+                ElseIf box Is Nothing Then
+                    box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                    If box Is Nothing Then Return
+                    ' The box is left unanswered for five minutes.
+                    SetField(form, "timdeco", TimeSpan.FromMinutes(5))
+                    Raise(form, "Timer2_Tick")
+                ElseIf ticks > 50 Then
+                    ' Still running five seconds on: answer, then close, so that the test fails instead of hanging.
+                    If box.Visible Then box.DialogResult = DialogResult.Yes Else form?.Close()
+                End If
+            End Sub
+        timer.Start()
+        Call New Global.AppliGARTEFEN.My.MyApplication().Run({})
+        timer.Dispose()
+        Assert.False(box.Visible)
+        Assert.Empty(Application.OpenForms)
+        Assert.Equal(1, Query("SELECT * FROM Sessions").Rows.Count)
         AssertSessionEnded("Forcee", True, Collab)
     End Sub
 
