@@ -104,7 +104,8 @@ Public Class Form1
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            Exit Sub
         End Try
 
         licenceUtils = Me.LoginTableAdapter1.CountUtilisees + 1
@@ -300,7 +301,7 @@ Public Class Form1
             licencetotal = Me.LoginTableAdapter1.COUTTOTAL
             licencelibre = licencetotal - licenceUtils
 
-            LoginTableAdapter1.UPDATEStatut(False, collab, DATA1.Item(0, 0).Value, DATA1.Item(0, 0).Value)
+            LoginTableAdapter1.UPDATEStatut(False, "Libre", DATA1.Item(0, 0).Value, DATA1.Item(0, 0).Value)
             Me.ConnexionsTableAdapter1.InsertConnexion(Today.ToShortDateString, Now.ToShortTimeString, LBL_Username.Text, "Forcee", DATA1.Item(0, 0).Value, DATA1.Item(1, 0).Value, licenceUtils, licencelibre)
             Me.SessionsTableAdapter1.InsertSession(Today.ToShortDateString, Now.ToShortTimeString, time1.ToString, LBL_Username.Text, DATA1.Item(0, 0).Value, typedeco, licenceUtils, licencelibre)
 
@@ -333,6 +334,7 @@ Public Class Form1
     Private Sub Form1_Closed(sender As Object, e As EventArgs) Handles Me.Closed
 
         If statutCo = False Then
+            If collabstatut = False Then Me.UserTableAdapter1.UPDATEStatut(False, Today, collab)
         Else
             MsgBox("Merci de ne pas fermer de cette facon l'application, il y a un bouton terminer")
             typedeco = True

@@ -36,9 +36,9 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Start_RegistersANewCollaborator()
-        Open()
-        Assert.Equal(1, Query("SELECT Id FROM [User] WHERE Nom = @p0", Collab).Rows.Count)
+    Public Sub Start_RegistersANewCollaboratorWhoConnectsOnceTheWindowIsClosed()
+        Open().Close()
+        Assert.False(CBool(Row("SELECT Statut FROM [User] WHERE Nom = @p0", Collab)(0)))
     End Sub
 
     <Fact>
@@ -70,15 +70,18 @@ Public Class JobTests
         Assert.Equal(Collab, Row("SELECT Collab FROM Login WHERE Id = 2")(0))
     End Sub
 
-    <Fact>
-    Public Sub NoLicenceLeft_ShowsAllUsedAndFermerDisconnects()
+    ' Fermer, or the title bar's close button.
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub NoLicenceLeft_ShowsAllUsedAndClosingDisconnects(fermer As Boolean)
         AddCollaborator(Collab, False)
         AddCollaborator("autre", True)
         AddLicence(1, True, "autre")
         Dim form As Form1 = Open()
         Assert.True(form.Panel1.Visible)
         Assert.Equal("Tous les accès sont utilisés", form.Label6.Text)
-        form.BT_Fermturepaslicence.PerformClick()
+        If fermer Then form.BT_Fermturepaslicence.PerformClick() Else form.Close()
         Assert.True(form.IsDisposed)
         Assert.False(CBool(Row("SELECT Statut FROM [User] WHERE Nom = @p0", Collab)(0)))
     End Sub
@@ -195,7 +198,7 @@ Public Class JobTests
         Assert.False(box.Visible)
         Assert.Empty(Application.OpenForms)
         Assert.Equal(1, Query("SELECT * FROM Sessions").Rows.Count)
-        AssertSessionEnded("Forcee", True, Collab)
+        AssertSessionEnded("Forcee", True, "Libre")
     End Sub
 
     <Fact>
