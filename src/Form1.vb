@@ -174,20 +174,20 @@ Public Class Form1
     End Sub
     Sub relance()
         Timer2.Interval = 1000
-        Dim valeurinfobox As String
+        Dim valeurinfobox As MsgBoxResult
         Try
             Me.TopMost = True
             time2 = TimeSpan.Zero
             Timer2.Start()
             valeurinfobox = MsgBox("Toujours connecté ? ", MsgBoxStyle.YesNo, "Vérification connexion")
             If statutCo = False Then Me.Close()
-            If valeurinfobox = 6 Then
+            If valeurinfobox = MsgBoxResult.Yes Then
                 Timer2.Stop()
                 time2 = TimeSpan.Zero
                 timdeco = TimeSpan.Zero
 
             End If
-            If valeurinfobox = 7 Then
+            If valeurinfobox = MsgBoxResult.No Then
                 BT_Termine.Text = "Terminer"
                 BT_Termine.PerformClick()
 
