@@ -109,7 +109,7 @@ Public Class Form1
         End Try
 
         licenceUtils = Me.LoginTableAdapter1.CountUtilisees + 1
-        licencetotal = Me.LoginTableAdapter1.COUTTOTAL
+        licencetotal = Me.LoginTableAdapter1.CountTotal
         licencelibre = licencetotal - licenceUtils
 
         LBL_Nbconnexion.Text = licenceUtils & "/" & licencetotal
@@ -204,7 +204,7 @@ Public Class Form1
         If BT_Termine.Text = "Terminer" Then
 
             licenceUtils = Me.LoginTableAdapter1.CountUtilisees
-            licencetotal = Me.LoginTableAdapter1.COUTTOTAL
+            licencetotal = Me.LoginTableAdapter1.CountTotal
             licencelibre = licencetotal - licenceUtils
 
             typedeco = False
@@ -298,7 +298,7 @@ Public Class Form1
         If timdeco > TimeSpan.FromMinutes(5) Then
             typedeco = True
             licenceUtils = Me.LoginTableAdapter1.CountUtilisees
-            licencetotal = Me.LoginTableAdapter1.COUTTOTAL
+            licencetotal = Me.LoginTableAdapter1.CountTotal
             licencelibre = licencetotal - licenceUtils
 
             LoginTableAdapter1.UPDATEStatut(False, "Libre", DATA1.Item(0, 0).Value, DATA1.Item(0, 0).Value)
@@ -341,7 +341,7 @@ Public Class Form1
 
 
             licenceUtils = Me.LoginTableAdapter1.CountUtilisees
-            licencetotal = Me.LoginTableAdapter1.COUTTOTAL
+            licencetotal = Me.LoginTableAdapter1.CountTotal
             licencelibre = licencetotal - licenceUtils
 
             Try

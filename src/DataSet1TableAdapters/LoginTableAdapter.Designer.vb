@@ -266,7 +266,7 @@ Namespace DataSet1TableAdapters
             End If
         End Function
         
-        Public Overloads Overridable Function COUTTOTAL() As Global.System.Nullable(Of Integer)
+        Public Overloads Overridable Function CountTotal() As Global.System.Nullable(Of Integer)
             Dim command As Global.System.Data.SqlClient.SqlCommand = Me.CommandCollection(7)
             Dim previousConnectionState As Global.System.Data.ConnectionState = command.Connection.State
             If ((command.Connection.State And Global.System.Data.ConnectionState.Open)  _
